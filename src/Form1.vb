@@ -60,12 +60,16 @@ Public Class Form1
 
     Private hisBooks As EmagazineService.Book()
 
+    Public Enum eLanguage
+        Arabic = 0
+    End Enum
+
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dataFolder = Application.StartupPath
         If Not dataFolder.EndsWith("\") Then
-            dataFolder &= "\"
+            dataFolder &= IO.Path.DirectorySeparatorChar
         End If
-        dataFolder += "Data\"
+        dataFolder += "Data" & IO.Path.DirectorySeparatorChar
         myAccConnString = "Provider=Microsoft.Jet.OLEDB.4.0;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Data Source=" & dataFolder &
                                 "mags.evravik;Mode=12;"
 
@@ -75,6 +79,7 @@ Public Class Form1
         Catch ex As Exception
             MsgBox(ErrMessage)
         End Try
+        ReadCurrents()
         AddHandler mnuMove2Archive.Click, AddressOf mnuMove2Archive_Click
         AddHandler mnuRestore.Click, AddressOf mnuRestore_Click
         AddHandler mnuDelete.Click, AddressOf mnuDelete_Click
@@ -136,7 +141,7 @@ Public Class Form1
         Try
             ErrMessage = "خطأ في استخراج عنوان المستخدم"
             ErrMessage = "خطأ في استخراج هوية المستخدم"
-            LoginInfo = MyService.loginDALRARIX(WhichEmail, WhichPassword, "1.1.1", GetMAC, "PC", "DALRARIX")
+            LoginInfo = MyService.loginICDL(WhichEmail, WhichPassword, "1.1.1", GetMAC, "PC", "DALRARIX")
             If LoginInfo.userid > 0 Then
                 GetUserID = LoginInfo.userid
                 Me.Text = InitialFormText & "     اسم المستخدم: " & WhichEmail
@@ -1149,9 +1154,9 @@ Public Class Form1
         Dim intNumberOfPages As Integer = 0
 
         Dim intPageOffset As Integer = 0
-        Dim listDictTitles As New List(Of Generic.Dictionary(Of String, Object))
+        Dim listDictTitles As New List(Of System.util.INullValueDictionary(Of String, Object))
         Dim page As Integer = 0
-        Dim arrBookmarks As List(Of Generic.Dictionary(Of String, Object)) = Nothing
+        Dim arrBookmarks As IList(Of System.util.INullValueDictionary(Of String, Object)) = Nothing
         Dim bytePassword = System.Text.Encoding.ASCII.GetBytes(whichPassword)
 
         If sourcePdfs.Length > 1 Then
