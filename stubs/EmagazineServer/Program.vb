@@ -40,6 +40,7 @@ Module Program
             Dim operation As XElement = XElement.Load(context.Request.InputStream).Element(Soap + "Body").Elements().First()
             Dim op As String = operation.Name.LocalName
             Dim args As Dictionary(Of String, String) = operation.Elements().ToDictionary(Function(e) e.Name.LocalName, Function(e) e.Value)
+            Console.WriteLine(op & ": " & String.Join("; ", args.Select(Function(a) a.Key & "=" & a.Value)))
             Dim result As Object = Perform(op, args)
             Dim envelope = <soap:Envelope xmlns:soap="http://schemas.xmlsoap.org/soap/envelope/">
                                <soap:Body>
@@ -49,6 +50,8 @@ Module Program
             bytes = Text.Encoding.UTF8.GetBytes(envelope.ToString(SaveOptions.DisableFormatting))
             context.Response.ContentType = "text/xml; charset=utf-8"
         End If
+        context.Response.KeepAlive = False
+        context.Response.ContentLength64 = bytes.Length
         context.Response.OutputStream.Write(bytes, 0, bytes.Length)
     End Sub
 
@@ -75,14 +78,14 @@ Module Program
                 Dim account As XElement = FindAccount(args("username"))
                 Return If(account Is Nothing, 0, CInt(account.@version))
             Case "getICDLbookslistperuser"
-                Return {<standardModules xmlns="http://tempuri.org/"><%= Books("standard") %></standardModules>,
-                        <optionalModules xmlns="http://tempuri.org/"><%= Books("optional") %></optionalModules>,
+                Return {<standardModules xmlns="http://tempuri.org/"><%= Books(Function(b) b.@kind = "standard") %></standardModules>,
+                        <optionalModules xmlns="http://tempuri.org/"><%= Books(Function(b) b.@kind = "optional") %></optionalModules>,
                         <optionalCount xmlns="http://tempuri.org/"><%= Catalogue.@optionalCount %></optionalCount>,
                         <totalnumberofallowedbooks xmlns="http://tempuri.org/"><%= Catalogue.@allowedBooks %></totalnumberofallowedbooks>}
             Case "numberofallowedbooks"
                 Return CInt(Catalogue.@allowedBooks)
             Case "getAllICDLbooks"
-                Return Books(Nothing)
+                Return Books(Function(b) True)
             Case "savechosenbooks"
                 ChosenBooks(CInt(args("userid"))) = args("books")
                 Return Nothing
@@ -90,7 +93,7 @@ Module Program
                 Dim chosen As String = Nothing
                 ChosenBooks.TryGetValue(CInt(args("userid")), chosen)
                 Dim ids() As String = If(chosen, "").Split(","c)
-                Dim found As XElement() = Books(Nothing).Where(Function(b) ids.Contains(b.<id>.Value)).ToArray()
+                Dim found As XElement() = Books(Function(b) ids.Contains(b.@id)).ToArray()
                 If found.Length = 0 Then Return <Book xmlns="http://tempuri.org/"><id>0</id><msg>No Record Found</msg></Book>
                 Return found
             Case "signoutbytype"
@@ -103,9 +106,9 @@ Module Program
         Return Catalogue.<account>.FirstOrDefault(Function(a) String.Equals(a.@email, email, StringComparison.OrdinalIgnoreCase))
     End Function
 
-    ' The catalogue's books of one kind (standard or optional, Nothing for all) as Book elements, in the order of Reference.vb.
-    Private Function Books(ByVal kind As String) As IEnumerable(Of XElement)
-        Return From b In Catalogue.<book> Where kind Is Nothing OrElse b.@kind = kind
+    ' The catalogue's books that pass include, as Book elements with their children in the order of Reference.vb.
+    Private Function Books(ByVal include As Func(Of XElement, Boolean)) As IEnumerable(Of XElement)
+        Return From b In Catalogue.<book> Where include(b)
                Select <Book xmlns="http://tempuri.org/">
                           <id><%= b.@id %></id>
                           <title><%= b.@title %></title>
