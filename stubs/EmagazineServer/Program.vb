@@ -14,30 +14,40 @@ Module Program
     Private FilesUrl As String
 
     Sub Main(ByVal args() As String)
-        Dim prefix As String = "http://localhost:" & If(args.Length > 0, args(0), "8731") & "/"
-        FilesUrl = prefix & "files/"
-        Dim listener As New Net.HttpListener()
-        listener.Prefixes.Add(prefix)
+        Dim port As Integer = If(args.Length > 0, CInt(args(0)), 8731)
+        FilesUrl = "http://localhost:" & port & "/files/"
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, port)
         listener.Start()
-        Console.WriteLine("e-magazine service stand-in listening on " & prefix)
+        Console.WriteLine("e-magazine service stand-in listening on http://localhost:" & port & "/")
         Do
-            Dim context As Net.HttpListenerContext = listener.GetContext()
-            Try
-                Answer(context)
-            Catch ex As Exception
-                Console.WriteLine(ex.Message)
-                context.Response.StatusCode = 500
-            End Try
-            context.Response.Close()
+            Using client As Net.Sockets.TcpClient = listener.AcceptTcpClient()
+                Try
+                    Answer(client.GetStream())
+                Catch ex As Exception
+                    Console.WriteLine(ex.Message)
+                End Try
+            End Using
         Loop
     End Sub
 
-    Private Sub Answer(ByVal context As Net.HttpListenerContext)
+    ' One HTTP request and its answer, then the connection closes. It sends no "100 Continue": Mono's client sends its
+    ' body at once and, given a 100 and the answer together, can lose the answer.
+    Private Sub Answer(ByVal stream As IO.Stream)
+        Dim head As New List(Of String)
+        Dim line As String = ReadLine(stream)
+        Do Until line = ""
+            head.Add(line)
+            line = ReadLine(stream)
+        Loop
+        Dim length As Integer = head.Where(Function(h) h.StartsWith("Content-Length:", StringComparison.OrdinalIgnoreCase)).Select(Function(h) CInt(h.Substring(15).Trim())).FirstOrDefault()
+        Dim body As Byte() = New IO.BinaryReader(stream).ReadBytes(length)
+        Dim type As String = "text/xml; charset=utf-8"
         Dim bytes() As Byte
-        If context.Request.HttpMethod = "GET" Then
-            bytes = IO.File.ReadAllBytes(IO.Path.Combine(Here, "data", IO.Path.GetFileName(context.Request.Url.AbsolutePath)))
+        If head(0).StartsWith("GET ") Then
+            type = "application/octet-stream"
+            bytes = IO.File.ReadAllBytes(IO.Path.Combine(Here, "data", IO.Path.GetFileName(head(0).Split(" "c)(1))))
         Else
-            Dim operation As XElement = XElement.Load(context.Request.InputStream).Element(Soap + "Body").Elements().First()
+            Dim operation As XElement = XElement.Parse(Text.Encoding.UTF8.GetString(body)).Element(Soap + "Body").Elements().First()
             Dim op As String = operation.Name.LocalName
             Dim args As Dictionary(Of String, String) = operation.Elements().ToDictionary(Function(e) e.Name.LocalName, Function(e) e.Value)
             Console.WriteLine(op & ": " & String.Join("; ", args.Select(Function(a) a.Key & "=" & a.Value)))
@@ -48,12 +58,22 @@ Module Program
                                </soap:Body>
                            </soap:Envelope>
             bytes = Text.Encoding.UTF8.GetBytes(envelope.ToString(SaveOptions.DisableFormatting))
-            context.Response.ContentType = "text/xml; charset=utf-8"
         End If
-        context.Response.KeepAlive = False
-        context.Response.ContentLength64 = bytes.Length
-        context.Response.OutputStream.Write(bytes, 0, bytes.Length)
+        Dim header() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Type: " & type & vbCrLf &
+                                                             "Content-Length: " & bytes.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+        stream.Write(header, 0, header.Length)
+        stream.Write(bytes, 0, bytes.Length)
     End Sub
+
+    Private Function ReadLine(ByVal stream As IO.Stream) As String
+        Dim line As New Text.StringBuilder()
+        Dim b As Integer = stream.ReadByte()
+        Do Until b = 10 OrElse b = -1
+            If b <> 13 Then line.Append(ChrW(b))
+            b = stream.ReadByte()
+        Loop
+        Return line.ToString()
+    End Function
 
     ' The answer of one operation: a number, the elements inside its Result, or Nothing for one that returns nothing.
     Private Function Perform(ByVal op As String, ByVal args As Dictionary(Of String, String)) As Object
