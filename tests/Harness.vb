@@ -12,11 +12,13 @@ Public Class ServiceStandIn
     Public Sub Dispose() Implements IDisposable.Dispose
         NewForms()
         StopService()
+        IO.Directory.Delete(DataFolder, True)
     End Sub
 End Class
 
 ' Runs the program's own forms as the program joins them: Form1's default instance with its dialogs, a fresh copy
-' of the shipped library beside the program (here the test host), and the service stand-in restarted for each test.
+' of the shipped library beside the program (here the test host, in the SDK's folder; removed when the run ends), and
+' the service stand-in restarted for each test.
 ' Dialogs are answered by a script of steps, each taken when its form is open; every message box is read and answered Yes.
 Friend Module Harness
     Friend ReadOnly Repo As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
@@ -170,10 +172,10 @@ Friend Module Harness
                            End Sub)
     End Sub
 
-    ' A new account of the new version signs in online and picks books 2, 3 (two parts) and 5.
-    Friend Sub ChooseNewReaderBooks()
+    ' A new account of the new version signs in, online unless said, and picks books 2, 3 (two parts) and 5.
+    Friend Sub ChooseNewReaderBooks(Optional ByVal offline As Boolean = False)
         SignIn("new@example.com", "secret")
-        ChooseMode(False)
+        ChooseMode(offline)
         [When](Of frmLanguage)(Sub(f)
                                    Tick(f.myStandardEng, 0)
                                    Tick(f.myStandardAra, 1)
