@@ -30,8 +30,8 @@ Module Program
         Loop
     End Sub
 
-    ' One HTTP request and its answer, then the connection closes. It sends no "100 Continue": Mono's client sends its
-    ' body at once and, given a 100 and the answer together, can lose the answer.
+    ' One HTTP request and its answer, then the connection closes, so no client keeps a connection to a stand-in that has
+    ' since been restarted. It sends no "100 Continue": the client sends its body without waiting for one.
     Private Sub Answer(ByVal stream As IO.Stream)
         Dim head As New List(Of String)
         Dim line As String = ReadLine(stream)
