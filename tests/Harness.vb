@@ -35,7 +35,8 @@ Friend Module Harness
         End Get
     End Property
 
-    ' A fresh start: new forms, an empty library, and the service stand-in with its catalogue as shipped.
+    ' A fresh start: new forms, an empty library, the service stand-in with its catalogue as shipped, and the program's
+    ' own Startup.
     Friend Sub Fresh()
         NewForms()
         StopService()
@@ -52,8 +53,7 @@ Friend Module Harness
         If IO.Directory.Exists(DataFolder) Then IO.Directory.Delete(DataFolder, True)
         IO.Directory.CreateDirectory(DataFolder)
         IO.File.Copy(IO.Path.Combine(Repo, "src", "Data", "mags.evravik"), DataFolder & "mags.evravik")
-        WindowsFormsSynchronizationContext.AutoInstall = False
-        If Not TypeOf Threading.SynchronizationContext.Current Is UiContext Then Threading.SynchronizationContext.SetSynchronizationContext(New UiContext(New WindowsFormsSynchronizationContext()))
+        GetType(Global.elraRix.My.MyApplication).GetMethod("OnStartup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Global.elraRix.My.MyProject.Application, {New ApplicationServices.StartupEventArgs(New Collections.ObjectModel.ReadOnlyCollection(Of String)({}))})
     End Sub
 
     Friend Sub StopService()
@@ -71,34 +71,6 @@ Friend Module Harness
             .frmBookList = Nothing
         End With
     End Sub
-
-    ' Mono's HTTP client awaits without ConfigureAwait(False). When the program calls the service synchronously on its
-    ' UI thread, a continuation is now and then posted to that thread, behind the blocked call, which then waits until
-    ' it times out. The program itself awaits nothing, so the await continuations posted to its thread run on the pool.
-    Private Class UiContext
-        Inherits Threading.SynchronizationContext
-        Private ReadOnly Inner As Threading.SynchronizationContext
-
-        Public Sub New(ByVal inner As Threading.SynchronizationContext)
-            Me.Inner = inner
-        End Sub
-
-        Public Overrides Sub Post(ByVal d As Threading.SendOrPostCallback, ByVal state As Object)
-            If d.Method.DeclaringType.Name = "SynchronizationContextAwaitTaskContinuation" Then
-                Threading.ThreadPool.QueueUserWorkItem(Sub(s) d(s), state)
-            Else
-                Inner.Post(d, state)
-            End If
-        End Sub
-
-        Public Overrides Sub Send(ByVal d As Threading.SendOrPostCallback, ByVal state As Object)
-            Inner.Send(d, state)
-        End Sub
-
-        Public Overrides Function CreateCopy() As Threading.SynchronizationContext
-            Return Me
-        End Function
-    End Class
 
     ' Adds a step: when a visible form of type T is open, act on it.
     Friend Sub [When](Of T As Form)(ByVal act As Action(Of T))
