@@ -25,15 +25,17 @@ Public Class BrowseTests
         Fresh()
         SignInNewReader()
         Raise(Cover(3), "OnClick", EventArgs.Empty)
-        Main.myTimer.Stop()
         Assert.Equal(DataFolder & "3.pdf", Main.pdfReader.Text)
         Assert.Equal("pw3", Main.CurrMagPassword)
         Assert.True(Main.pdfReader.Visible)
         Assert.False(Main.flpCovers.Visible)
+        Dim ticks As Integer = 0
+        AddHandler Main.myTimer.Tick, Sub() ticks += 1
+        WaitFor(Function() ticks >= 2)
+        Assert.True(Main.myTimer.Enabled)
         Raise(Main.picList, "OnClick", EventArgs.Empty)
         Main.lvPdfs.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "5").Selected = True
         Raise(Main.lvPdfs, "OnItemActivate", EventArgs.Empty)
-        Main.myTimer.Stop()
         Assert.Equal(DataFolder & "5.pdf", Main.pdfReader.Text)
         Assert.Equal("pw5", Main.CurrMagPassword)
     End Sub
