@@ -581,7 +581,7 @@ Public Class Form1
                 mycover.ContextMenu = myContextMenu
                 'this is here so that the click event is always called, not double click
                 AddHandler mycover.Click, AddressOf coverLabel_myDblClick
-                AddHandler mycover.MouseUp, AddressOf coverLabel_myMouseUp
+                AddHandler mycover.MouseDown, AddressOf coverLabel_myMouseDown
                 flpCovers.Controls.Add(mycover)
 
                 'add content to lvPdfs
@@ -864,7 +864,7 @@ Public Class Form1
         displayMag(sender.tag)
     End Sub
 
-    Private Sub coverLabel_myMouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub coverLabel_myMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
         CurrentIssueID = sender.tag
         FillContextMenu()
     End Sub

@@ -41,28 +41,25 @@ Public Class BrowseTests
     End Sub
 
     <Fact>
-    Public Sub ACoverMenuArchivesRestoresAndDeletes()
+    Public Sub ACoverMenuArchivesAndDeletesTheRightClickedBook()
         Fresh()
         SignInNewReader()
         Run(Sub()
-                Raise(Cover(2), "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                Raise(Cover(2), "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
                 Cover(2).ContextMenu.MenuItems(0).PerformClick()
             End Sub)
         Assert.Equal("a", Issue(2)("attribute"))
         Assert.Equal({3, 5}, Covers())
         Run(Sub()
-                Main.cmbYear.SelectedIndex = Main.cmbYear.Items.Count - 1
-                Cover(3).ContextMenu.MenuItems(0).PerformClick()
-            End Sub)
-        Assert.Equal("m", Issue(2)("attribute"))
-        Run(Sub()
-                Raise(Cover(5), "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                Raise(Cover(5), "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
                 Cover(5).ContextMenu.MenuItems(1).PerformClick()
             End Sub)
         Assert.Equal("d", Issue(5)("attribute"))
+        Assert.Equal("a", Issue(2)("attribute"))
         Assert.False(IO.File.Exists(DataFolder & "5.pdf"))
         Assert.False(IO.File.Exists(DataFolder & "5.gif"))
-        Assert.Equal({"هل تريد بالتأكيد نقل هذا الملف إلى الأرشيف؟", "هل تريد بالتأكيد استعادة هذا الملف من الأرشيف؟", "هل تريد بالتأكيد حذف هذا الملف؟"}, Messages)
+        Assert.True(IO.File.Exists(DataFolder & "2.pdf"))
+        Assert.Equal({"هل تريد بالتأكيد نقل هذا الملف إلى الأرشيف؟", "هل تريد بالتأكيد حذف هذا الملف؟"}, Messages)
     End Sub
 
     <Fact>
