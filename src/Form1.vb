@@ -763,9 +763,9 @@ Public Class Form1
         lblProgress.Text = e.ProgressPercentage & "%"
     End Sub
 
-    Private Sub mydownloader_Completed() Handles myDownloader.DownloadStringCompleted,
+    Private Sub mydownloader_Completed(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles myDownloader.DownloadStringCompleted,
                                                                     myDownloader.DownloadFileCompleted, myDownloader.DownloadDataCompleted
-        If DownloadCanceled Then
+        If DownloadCanceled Or e.Cancelled Or e.Error IsNot Nothing Then
             DownloadCanceled = False
             Exit Sub
         End If

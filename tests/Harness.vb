@@ -43,17 +43,23 @@ Friend Module Harness
         ServiceLog.Clear()
         Messages.Clear()
         Steps.Clear()
-        Dim configuration As String = IO.Path.GetFileName(IO.Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar)))
-        Service = New Diagnostics.Process()
-        Service.StartInfo = New Diagnostics.ProcessStartInfo("mono", IO.Path.Combine(Repo, "stubs", "EmagazineServer", "bin", configuration, "net48", "EmagazineServer.exe")) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        AddHandler Service.OutputDataReceived, Sub(sender, e) If e.Data IsNot Nothing Then SyncLock ServiceLog : ServiceLog.Add(e.Data) : End SyncLock
-        Service.Start()
-        Service.BeginOutputReadLine()
-        WaitFor(Function() ServiceLog.Count > 0)
+        StartService()
         If IO.Directory.Exists(DataFolder) Then IO.Directory.Delete(DataFolder, True)
         IO.Directory.CreateDirectory(DataFolder)
         IO.File.Copy(IO.Path.Combine(Repo, "src", "Data", "mags.evravik"), DataFolder & "mags.evravik")
         GetType(Global.elraRix.My.MyApplication).GetMethod("OnStartup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Global.elraRix.My.MyProject.Application, {New ApplicationServices.StartupEventArgs(New Collections.ObjectModel.ReadOnlyCollection(Of String)({}))})
+    End Sub
+
+    ' The service stand-in with its catalogue as shipped; what it logs goes to ServiceLog.
+    Friend Sub StartService()
+        Dim configuration As String = IO.Path.GetFileName(IO.Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar)))
+        Service = New Diagnostics.Process()
+        Service.StartInfo = New Diagnostics.ProcessStartInfo("mono", IO.Path.Combine(Repo, "stubs", "EmagazineServer", "bin", configuration, "net48", "EmagazineServer.exe")) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        AddHandler Service.OutputDataReceived, Sub(sender, e) If e.Data IsNot Nothing Then SyncLock ServiceLog : ServiceLog.Add(e.Data) : End SyncLock
+        Dim started As Integer = ServiceLog.Count
+        Service.Start()
+        Service.BeginOutputReadLine()
+        WaitFor(Function() ServiceLog.Count > started)
     End Sub
 
     Friend Sub StopService()

@@ -57,6 +57,13 @@ Public Class LibraryTests
         Threading.Thread.Sleep(500)
         Application.DoEvents()
         Assert.Equal(0L, CLng(Issue(2)("partDownloaded")))
+        StopService()
+        Run(Sub() Main.btnRestartDownloading.PerformClick())
+        Threading.Thread.Sleep(500)
+        Application.DoEvents()
+        Assert.Equal(0L, CLng(Issue(2)("partDownloaded")))
+        StartService()
+        Main.btnCancel.PerformClick()
         Run(Sub() Main.btnRestartDownloading.PerformClick(), AddressOf AllDownloaded)
         Assert.False(Main.btnRestartDownloading.Visible)
         Main.btnRestartDownloading.Visible = True
