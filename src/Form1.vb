@@ -109,8 +109,8 @@ Public Class Form1
                         i = 0
                         i = MyService.signoutbytype(custID, GetMAC(), "DALRARIX")
                     Catch ex As Exception
-                        MsgBox("حصل خطأ غير متوقع 2 في الإنهاء. سنعاود المحاولة مرة أخرى")
                     End Try
+                    If i <> 1 AndAlso MsgBox("حصل خطأ غير متوقع 2 في الإنهاء. سنعاود المحاولة مرة أخرى", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then Exit Do
                 Loop Until i = 1
             End If
         End If
@@ -253,8 +253,8 @@ Public Class Form1
                             i = 0
                             i = MyService.update_connectiontype(IIf(OfflineUser, 0, 1), GetUserID_offline)
                         Catch ex As Exception
-                            MsgBox("حصل خطأ غير متوقع في حفظ نمط الاستخدام. سنعاود المحاولة مرة أخرى")
                         End Try
+                        If i <> 1 AndAlso MsgBox("حصل خطأ غير متوقع في حفظ نمط الاستخدام. سنعاود المحاولة مرة أخرى", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then Exit Do
                     Loop Until i = 1
                 End If
 
@@ -272,7 +272,7 @@ Public Class Form1
                                 MyService.savechosenbooks(GetUserID_offline, ChosenBooks)
                                 i = 1
                             Catch ex As Exception
-                                MsgBox("حصل خطأ غير متوقع 3 في الحفظ. سنعاود المحاولة مرة أخرى")
+                                If MsgBox("حصل خطأ غير متوقع 3 في الحفظ. سنعاود المحاولة مرة أخرى", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then Exit Do
                             End Try
                         Loop Until i = 1
                     Else
@@ -294,7 +294,7 @@ Public Class Form1
                                 MyService.savechosenbooks(GetUserID_offline, ChosenBooks)
                                 i = 1
                             Catch ex As Exception
-                                MsgBox("حصل خطأ غير متوقع 4 في الحفظ. سنعاود المحاولة مرة أخرى")
+                                If MsgBox("حصل خطأ غير متوقع 4 في الحفظ. سنعاود المحاولة مرة أخرى", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then Exit Do
                             End Try
                         Loop Until i = 1
                     End If
@@ -1265,8 +1265,8 @@ Public Class Form1
                     i = 0
                     i = MyService.signoutbytype(custID, GetMAC(), "DALRARIX")
                 Catch ex As Exception
-                    MsgBox("حصل خطأ غير متوقع في الإنهاء. يجب أن تكون متصلاً بالانترنت." & vbCr & "سنعاود المحاولة مرة أخرى")
                 End Try
+                If i <> 1 AndAlso MsgBox("حصل خطأ غير متوقع في الإنهاء. يجب أن تكون متصلاً بالانترنت." & vbCr & "سنعاود المحاولة مرة أخرى", MsgBoxStyle.RetryCancel) = MsgBoxResult.Cancel Then Exit Do
             Loop Until i = 1
         End If
         End

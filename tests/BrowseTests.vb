@@ -73,7 +73,16 @@ Public Class BrowseTests
         NewForms()
         SignIn("new@example.com", "secret")
         Start()
-        Main.Close()
+        ' Closing with the service out of reach: the user cancels the sign-out, which the service, back by then, would take.
+        Dim service As EmagazineService.ServiceSoapClient = Main.MyService
+        Main.MyService = New EmagazineService.ServiceSoapClient("ServiceSoap", "http://localhost:1/")
+        Answer = Function()
+                     Main.MyService = service
+                     Return DialogResult.Cancel
+                 End Function
+        Run(Sub() Main.Close())
+        Assert.Equal({"حصل خطأ غير متوقع 2 في الإنهاء. سنعاود المحاولة مرة أخرى"}, Messages)
+        Assert.Equal(1, ServiceLog.Where(Function(l) l.StartsWith("signoutbytype")).Count())
         Assert.Equal(2024L, CLng(Rows("SELECT CurrentYear FROM currents WHERE ID = 1")(0)(0)))
     End Sub
 

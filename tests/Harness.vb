@@ -19,12 +19,14 @@ End Class
 ' Runs the program's own forms as the program joins them: Form1's default instance with its dialogs, a fresh copy
 ' of the shipped library beside the program (here the test host, in the SDK's folder; removed when the run ends), and
 ' the service stand-in restarted for each test.
-' Dialogs are answered by a script of steps, each taken when its form is open; every message box is read and answered Yes.
+' Dialogs are answered by a script of steps, each taken when its form is open; every message box is read and answered
+' by Answer, Yes unless a test says otherwise.
 Friend Module Harness
     Friend ReadOnly Repo As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
     Friend ReadOnly DataFolder As String = IO.Path.Combine(Application.StartupPath, "Data") & IO.Path.DirectorySeparatorChar
     Friend ReadOnly Messages As New List(Of String)
     Friend ReadOnly ServiceLog As New List(Of String)
+    Friend Answer As Func(Of DialogResult)
     Private ReadOnly Steps As New Queue(Of Func(Of Boolean))
     Private WithEvents Script As New Timer With {.Interval = 50}
     Private Service As Diagnostics.Process
@@ -43,6 +45,7 @@ Friend Module Harness
         ServiceLog.Clear()
         Messages.Clear()
         Steps.Clear()
+        Answer = Function() DialogResult.Yes
         StartService()
         If IO.Directory.Exists(DataFolder) Then IO.Directory.Delete(DataFolder, True)
         IO.Directory.CreateDirectory(DataFolder)
@@ -113,7 +116,7 @@ Friend Module Harness
     Private Sub Script_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Script.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible).ToList()
             Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-            box.DialogResult = DialogResult.Yes
+            box.DialogResult = Answer()
             Return
         Next
         If Steps.Count > 0 AndAlso Steps.Peek()() Then Steps.Dequeue()
