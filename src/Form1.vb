@@ -1040,7 +1040,8 @@ Public Class Form1
     End Sub
 
     Private Sub GenerateQuery()
-        query = "SELECT * FROM issues WHERE (userI = """ & custID & """) AND (attribute = ""m"") "
+        query = "SELECT * FROM issues WHERE (userI = """ & custID & """) AND (attribute = " & IIf(CurrentYear = -1, """a""", """m""") & ") "
+        If CurrentYear > 0 Then query &= "AND (Year([date]) = ?) "
         If Not hisBooks Is Nothing Then
             query &= "AND ("
             For i = 0 To hisBooks.Count - 1
@@ -1073,6 +1074,7 @@ Public Class Form1
         End If
         GenerateQuery()
         Dim myCommand As New OleDb.OleDbCommand(query, myAccConn)
+        If CurrentYear > 0 Then myCommand.Parameters.AddWithValue("@year", CurrentYear)
         If Not hisBooks Is Nothing Then
             For i = 0 To hisBooks.Count - 1
                 myCommand.Parameters.AddWithValue("@issueID" & i, hisBooks(i).id)

@@ -5,6 +5,8 @@ Public Class BrowseTests
         Fresh()
         SignInNewReader()
         Assert.Equal({"كل السنوات", "2024", "2023", "أرشيف"}, Main.cmbYear.Items.Cast(Of Object)().Select(Function(y) CStr(y)))
+        Main.cmbYear.SelectedIndex = 2
+        Assert.Equal({2}, Covers())
         Execute("UPDATE issues SET attribute = 'a' WHERE issueID = 2")
         Execute("UPDATE issues SET partDownloaded = 0 WHERE issueID = 5")
         NewForms()
@@ -59,7 +61,15 @@ Public Class BrowseTests
         Assert.False(IO.File.Exists(DataFolder & "5.pdf"))
         Assert.False(IO.File.Exists(DataFolder & "5.gif"))
         Assert.True(IO.File.Exists(DataFolder & "2.pdf"))
-        Assert.Equal({"هل تريد بالتأكيد نقل هذا الملف إلى الأرشيف؟", "هل تريد بالتأكيد حذف هذا الملف؟"}, Messages)
+        Main.cmbYear.SelectedIndex = Main.cmbYear.Items.Count - 1
+        Assert.Equal({2}, Covers())
+        Run(Sub()
+                Raise(Cover(2), "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                Cover(2).ContextMenu.MenuItems(0).PerformClick()
+            End Sub)
+        Assert.Equal("m", Issue(2)("attribute"))
+        Assert.Empty(Covers())
+        Assert.Equal({"هل تريد بالتأكيد نقل هذا الملف إلى الأرشيف؟", "هل تريد بالتأكيد حذف هذا الملف؟", "هل تريد بالتأكيد استعادة هذا الملف من الأرشيف؟"}, Messages)
     End Sub
 
     <Fact>
