@@ -565,6 +565,8 @@ Public Class Form1
                     Dim copyBMP As New Bitmap(picCurrCover.Width, picCurrCover.Height)
                     Dim g As Graphics = Graphics.FromImage(copyBMP)
                     g.DrawImage(bmp, 0, 0, copyBMP.Width, copyBMP.Height)
+                    g.Dispose()
+                    bmp.Dispose()
 
                     mycover.Image = copyBMP
                 Else
