@@ -1155,6 +1155,7 @@ Public Class Form1
         Dim pdfDoc As iTextSharp.text.Document = Nothing
         Dim importedPage As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim pdfCopy As iTextSharp.text.pdf.PdfCopy = Nothing
+        Dim outStream As IO.FileStream = Nothing
         Dim intNumberOfPages As Integer = 0
 
         Dim intPageOffset As Integer = 0
@@ -1178,7 +1179,8 @@ Public Class Form1
                     If i = 0 Then
                         'If it is the first merged PDF, Initialize document, PdfWriter and PdfReader
                         pdfDoc = New iTextSharp.text.Document(pdfReader.GetPageSizeWithRotation(1))
-                        pdfCopy = New iTextSharp.text.pdf.PdfCopy(pdfDoc, New IO.FileStream(outputPdf, IO.FileMode.Create))
+                        outStream = New IO.FileStream(outputPdf, IO.FileMode.Create)
+                        pdfCopy = New iTextSharp.text.pdf.PdfCopy(pdfDoc, outStream)
                         pdfDoc.Open()
                         intPageOffset = intNumberOfPages
                     Else
@@ -1205,6 +1207,8 @@ Public Class Form1
                 'Clean up
                 pdfDoc.Close()
             Catch exx As Exception
+                If pdfReader IsNot Nothing Then pdfReader.Close()
+                If outStream IsNot Nothing Then outStream.Close()
                 MsgBox(ErrMessage)
             End Try
         End If
@@ -1212,10 +1216,12 @@ Public Class Form1
 
     Private Function SetSecurityPasswords(ByVal sourcePdf As String, ByVal outputPdf As String, ByVal userPassword As String, ByVal ownerPassword As String) As Boolean
         'Set a User Password and an Owner Password
+        Dim outFileStream As System.IO.FileStream = Nothing
+        Dim reader As iTextSharp.text.pdf.PdfReader = Nothing
         Try
             ErrMessage = "خطأ في ضبط التكوين"
-            Dim outFileStream As New System.IO.FileStream(outputPdf, IO.FileMode.Create)
-            Dim reader As iTextSharp.text.pdf.PdfReader = New iTextSharp.text.pdf.PdfReader(sourcePdf)
+            outFileStream = New System.IO.FileStream(outputPdf, IO.FileMode.Create)
+            reader = New iTextSharp.text.pdf.PdfReader(sourcePdf)
             Dim bytePassword = System.Text.Encoding.ASCII.GetBytes(userPassword)
             Dim byteOwnerPassword = System.Text.Encoding.ASCII.GetBytes(ownerPassword)
             Dim intermeadiate As Integer = 20
@@ -1223,6 +1229,12 @@ Public Class Form1
             reader.Close()
             Return True
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
+            If outFileStream IsNot Nothing Then
+                'no final file is left behind, so that the parts are merged again
+                outFileStream.Close()
+                My.Computer.FileSystem.DeleteFile(outputPdf)
+            End If
             MsgBox(ErrMessage)
             Return False
         Finally
