@@ -41,7 +41,7 @@ Public Class frmLogin
                         MsgBox("لا يحق لك الدخول من هذا الجهاز")
                         End
                     End If
-                    If LCase(Form1.userPassword) <> LCase(dsUser.Tables(0).Rows(0).Item("userPassword")) Then
+                    If Form1.userPassword <> dsUser.Tables(0).Rows(0).Item("userPassword") Then
                         MsgBox("كلمة المرور هذه غير صحيحة")
                         Exit Sub
                     End If
