@@ -112,20 +112,10 @@ Public Class frmBookList
     ' please refer to forms.designer and form1.vb
     Dim myAraClickedItem As Integer
     ''' <summary>
-    ''' The item comes from myAraClickedItem, set in MouseDown, not from e.
+    ''' The item comes from e, also when the check is toggled with the keyboard.
     ''' </summary>
     Private Sub myLVAra_ItemChecked(sender As System.Object, e As System.Windows.Forms.ItemCheckedEventArgs) Handles myLVAra.ItemChecked
-        ' e.Index is not correct here.
-        ' reminder:
-        ' if we add backcolor code line then delete it, then the control seem to lose its "hook" into the
-        ' symbol "e". so we need to get the index from global variable
-        ' this my cause a new and later event to set the global variable "myClickedItem" incorrectly
-        ' after the current event here (ItemChecked) is done. So to prevent this mix-up
-        ' the answer is to LET the global var come with value -1 as the subject of "ignore"
-        ' by the innard events of the list (select, mouseup, ItemChecked), because here we
-        ' do our best to make the global var come with -1
-
-        If myAraClickedItem < 0 Then Exit Sub
+        myAraClickedItem = e.Item.Index
         With Me.myLVAra
             Try
                 ' A gray item is the other edition of a book already checked in the English list,
@@ -189,16 +179,8 @@ Public Class frmBookList
     Dim myEngClickedItem As Integer
 
     Private Sub myLVEng_ItemChecked(sender As System.Object, e As System.Windows.Forms.ItemCheckedEventArgs) Handles myLVEng.ItemChecked
-        ' e.Index is not correct here.
-        ' reminder:
-        ' if we add backcolor code line then delete it, then the control seem to lose its "hook" into the
-        ' symbol "e". so we need to get the index from global variable
-        ' this my cause a new and later event to set the global variable "myLVEngClickedItem" incorrectly
-        ' after the current event here (ItemChecked) is done. So to prevent this mix-up
-        ' the answer is to LET the global var come with value -1 as the subject of "ignore"
-        ' by the innard events of the list (select, mouseup, ItemChecked), because here we
-        ' do our best to make the global var come with -1
-        If myEngClickedItem < 0 Then Exit Sub
+        ' e.Item is the item whose check changed, by a click or by the keyboard.
+        myEngClickedItem = e.Item.Index
         With Me.myLVEng
             Try
                 ' Same as the Arabic handler with the two lists swapped: a gray English item is

@@ -1,8 +1,8 @@
 Public Class frmLanguage
     Private SelectionCount As Integer
     ''' <summary>
-    ''' Each index is set by the matching MouseDown, which fires before ItemChecked. The ItemChecked
-    ''' handlers act on this stored index, not on e.Item.
+    ''' Each index is set by the matching MouseDown, and by ItemChecked from e.Item, so that a check
+    ''' toggled with the keyboard acts on its own item.
     ''' </summary>
     Dim myStandardClickedItemAra, myStandardClickedItemEng, myOptionalClickedItemAra, myOptionalClickedItemEng As Integer
 
@@ -155,7 +155,7 @@ Public Class frmLanguage
     End Sub
 
     Private Sub myStandardAra_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles myStandardAra.ItemChecked
-        If myStandardClickedItemAra < 0 Then Exit Sub
+        myStandardClickedItemAra = e.Item.Index
         Try
             ' Gray means the other edition of this book is already checked. The new check is
             ' undone so a book cannot be taken in both languages.
@@ -192,7 +192,7 @@ Public Class frmLanguage
     End Sub
 
     Private Sub myStandardEng_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles myStandardEng.ItemChecked
-        If myStandardClickedItemEng < 0 Then Exit Sub
+        myStandardClickedItemEng = e.Item.Index
         Try
             ' Gray means the Arabic edition is already checked, so this check is undone.
             If myStandardEng.Items(myStandardClickedItemEng).ForeColor = Drawing.Color.Gray Then
@@ -229,7 +229,7 @@ Public Class frmLanguage
     End Sub
 
     Private Sub myOptionalAra_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles myOptionalAra.ItemChecked
-        If myOptionalClickedItemAra < 0 Then Exit Sub
+        myOptionalClickedItemAra = e.Item.Index
         Try
             ' Gray means the English edition is already checked, so this check is undone.
             If myOptionalAra.Items(myOptionalClickedItemAra).ForeColor = Drawing.Color.Gray Then
@@ -264,7 +264,7 @@ Public Class frmLanguage
     End Sub
 
     Private Sub myOptionalEng_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles myOptionalEng.ItemChecked
-        If myOptionalClickedItemEng < 0 Then Exit Sub
+        myOptionalClickedItemEng = e.Item.Index
         Try
             ' Gray means the Arabic edition is already checked, so this check is undone.
             If myOptionalEng.Items(myOptionalClickedItemEng).ForeColor = Drawing.Color.Gray Then
