@@ -582,7 +582,7 @@ Public Class Form1
                 mycover.Tag = whichDS.Tables(0).Rows(i).Item("issueID")
                 mycover.ContextMenu = myContextMenu
                 'this is here so that the click event is always called, not double click
-                AddHandler mycover.Click, AddressOf coverLabel_myDblClick
+                AddHandler mycover.Click, AddressOf coverLabel_myClick
                 AddHandler mycover.MouseDown, AddressOf coverLabel_myMouseDown
                 flpCovers.Controls.Add(mycover)
 
@@ -862,7 +862,7 @@ Public Class Form1
         KickStartDownloading(True)
     End Sub
 
-    Private Sub coverLabel_myDblClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub coverLabel_myClick(ByVal sender As Object, ByVal e As System.EventArgs)
         displayMag(sender.tag)
     End Sub
 
