@@ -414,7 +414,7 @@ Public Class Form1
             'for each book in webservice
             For i = 0 To hisBooks.Count - 1
                 Dim myNewInsert As Boolean = True
-                Dim myISSUENO As String = ""
+                Dim myEncryptedPassword As String = ""
                 Dim myQuery As New OleDb.OleDbCommand
 
                 For j = 0 To dsUserMags.Tables(0).Rows.Count - 1
@@ -444,9 +444,9 @@ Public Class Form1
                     Else
                         query &= "0, 0, "
                     End If
-                    myISSUENO = EncryptString(hisBooks(i).password)
+                    myEncryptedPassword = EncryptString(hisBooks(i).password)
                     query &= "?)"
-                    myQuery.Parameters.AddWithValue("@passwrd", myISSUENO)
+                    myQuery.Parameters.AddWithValue("@passwrd", myEncryptedPassword)
                 Else
                     'modify
                     ErrMessage = "خطأ في تعديل البيانات"
@@ -480,7 +480,7 @@ Public Class Form1
                     End If
                 End If
 
-                If Not myISSUENO = "CryptError" And Not query = "" Then
+                If Not myEncryptedPassword = "CryptError" And Not query = "" Then
                     myQuery.Connection = myAccConn
                     myQuery.CommandText = query
                     j = myQuery.ExecuteNonQuery
