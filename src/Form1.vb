@@ -1224,8 +1224,8 @@ Public Class Form1
             reader = New iTextSharp.text.pdf.PdfReader(sourcePdf)
             Dim bytePassword = System.Text.Encoding.ASCII.GetBytes(userPassword)
             Dim byteOwnerPassword = System.Text.Encoding.ASCII.GetBytes(ownerPassword)
-            Dim intermeadiate As Integer = 20
-            iTextSharp.text.pdf.PdfEncryptor.Encrypt(reader, outFileStream, bytePassword, byteOwnerPassword, intermeadiate, True)
+            iTextSharp.text.pdf.PdfEncryptor.Encrypt(reader, outFileStream, bytePassword, byteOwnerPassword,
+                iTextSharp.text.pdf.PdfWriter.ALLOW_DEGRADED_PRINTING Or iTextSharp.text.pdf.PdfWriter.ALLOW_COPY, True)
             reader.Close()
             Return True
         Catch ex As Exception
