@@ -436,9 +436,9 @@ Public Class Form1
                     myQuery.Parameters.AddWithValue("@userI", custID.ToString)
                     myQuery.Parameters.AddWithValue("@issueID", hisBooks(i).id)
                     myQuery.Parameters.AddWithValue("@date", hisBooks(i).rdate)
-                    myQuery.Parameters.AddWithValue("@title", hisBooks(i).title.ToString.Trim)
+                    myQuery.Parameters.AddWithValue("@title", hisBooks(i).title.Trim)
                     myQuery.Parameters.AddWithValue("@partCount", hisBooks(i).partcount)
-                    If My.Computer.FileSystem.FileExists(dataFolder & "" & hisBooks(i).id & ".pdf") Then
+                    If My.Computer.FileSystem.FileExists(dataFolder & hisBooks(i).id & ".pdf") Then
                         query &= "?, 1, "
                         myQuery.Parameters.AddWithValue("@partDownloaded", hisBooks(i).partcount)
                     Else
