@@ -64,7 +64,7 @@ Namespace EmagazineService
         End Function
         
         ''' <summary>
-        ''' All of these parameters except none are Strings, so two swapped arguments still compile
+        ''' All of these parameters are Strings, so two swapped arguments still compile
         ''' and are sent in the wrong fields. The order here ends with version, device_type,
         ''' device_id, which differs from login.
         ''' </summary>
